@@ -116,55 +116,45 @@ namespace MSDataRepeaterLib {
     }
     
     /// <summary>
-    /// Handler delegate for the event of the same name. TypeLibType 16 marks it hidden, and
-    /// ComVisible(false) keeps it out of any exported type library. Each delegate's parameters,
-    /// by-reference modifiers and marshalling attributes must stay identical to the matching
-    /// DDataRepeaterEvents method.
+    /// Handler delegate for the event of the same name. ComVisible(false) keeps it out of any
+    /// exported type library. Each delegate's parameters, by-reference modifiers and marshalling
+    /// attributes must stay identical to the matching DDataRepeaterEvents method.
     /// </summary>
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void DDataRepeaterEvents_ActiveRowChangedEventHandler();
     
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void DDataRepeaterEvents_ClickEventHandler();
     
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void DDataRepeaterEvents_CurrentRecordChangedEventHandler();
     
     /// <summary>
     /// Mirrors DataUpdate exactly: Cancel by reference, Record as a VARIANT, Field as a BSTR.
     /// </summary>
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void DDataRepeaterEvents_DataUpdateEventHandler(
                         ref bool Cancel, 
                         [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Struct)] object Record, 
                         [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.BStr)] string Field);
     
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void DDataRepeaterEvents_DblClickEventHandler();
     
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void DDataRepeaterEvents_KeyDownEventHandler(
                         ref short KeyCode, 
                         short Shift);
     
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void DDataRepeaterEvents_KeyPressEventHandler(
                         ref short KeyAscii);
     
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void DDataRepeaterEvents_KeyUpEventHandler(
                         ref short KeyCode, 
                         short Shift);
     
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void DDataRepeaterEvents_MouseDownEventHandler(
                         short Button, 
@@ -173,7 +163,6 @@ namespace MSDataRepeaterLib {
                         [global::System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int y);
     
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void DDataRepeaterEvents_MouseMoveEventHandler(
                         short Button, 
                         short Shift, 
@@ -181,24 +170,69 @@ namespace MSDataRepeaterLib {
                         [global::System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int y);
     
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void DDataRepeaterEvents_MouseUpEventHandler(
                         short Button, 
                         short Shift, 
                         [global::System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_XPOS_PIXELS")] int x, 
                         [global::System.Runtime.InteropServices.ComAliasNameAttribute("stdole.OLE_YPOS_PIXELS")] int y);
     
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void DDataRepeaterEvents_RepeatedControlLoadedEventHandler();
     
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
     public delegate void DDataRepeaterEvents_RepeatedControlUnloadEventHandler();
     
     [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
-    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
     public delegate void DDataRepeaterEvents_VisibleRecordsChangedEventHandler();
+    
+    /// <summary>
+    /// The events of DDataRepeaterEvents as .NET events. Adding the first handler through this
+    /// interface makes the runtime create the provider named here, handing it the control; the
+    /// provider advises one sink helper per handler on the control's connection point.
+    /// </summary>
+    [global::System.Runtime.InteropServices.ComVisibleAttribute(false)]
+    [global::System.Runtime.InteropServices.ComEventInterfaceAttribute(typeof(DDataRepeaterEvents), typeof(DDataRepeaterEvents_EventProvider))]
+    [global::System.Runtime.InteropServices.TypeLibTypeAttribute(16)]
+    public interface DDataRepeaterEvents_Event {
+        
+        event DDataRepeaterEvents_RepeatedControlUnloadEventHandler RepeatedControlUnload;
+        
+        event DDataRepeaterEvents_RepeatedControlLoadedEventHandler RepeatedControlLoaded;
+        
+        event DDataRepeaterEvents_DataUpdateEventHandler DataUpdate;
+        
+        event DDataRepeaterEvents_CurrentRecordChangedEventHandler CurrentRecordChanged;
+        
+        event DDataRepeaterEvents_VisibleRecordsChangedEventHandler VisibleRecordsChanged;
+        
+        event DDataRepeaterEvents_ActiveRowChangedEventHandler ActiveRowChanged;
+        
+        event DDataRepeaterEvents_MouseUpEventHandler MouseUp;
+        
+        event DDataRepeaterEvents_MouseMoveEventHandler MouseMove;
+        
+        event DDataRepeaterEvents_MouseDownEventHandler MouseDown;
+        
+        event DDataRepeaterEvents_KeyPressEventHandler KeyPress;
+        
+        event DDataRepeaterEvents_KeyUpEventHandler KeyUp;
+        
+        event DDataRepeaterEvents_KeyDownEventHandler KeyDown;
+        
+        event DDataRepeaterEvents_DblClickEventHandler DblClick;
+        
+        event DDataRepeaterEvents_ClickEventHandler Click;
+    }
+    
+    /// <summary>
+    /// The control's coclass interface, with the Guid of its default interface IDataRepeater and
+    /// the events of DDataRepeaterEvents_Event. Creating it creates a DataRepeaterClass.
+    /// </summary>
+    [global::System.Runtime.InteropServices.ComImportAttribute()]
+    [global::System.Runtime.InteropServices.GuidAttribute("5DBB7C60-8909-11D0-9483-00A0C91110ED")]
+    [global::System.Runtime.InteropServices.CoClassAttribute(typeof(DataRepeaterClass))]
+    public interface DataRepeater : IDataRepeater, DDataRepeaterEvents_Event {
+    }
     
     /// <summary>
     /// Runtime-callable wrapper for the control's coclass. The GUID is the CLSID, so constructing
@@ -230,6 +264,34 @@ namespace MSDataRepeaterLib {
         [global::System.Runtime.CompilerServices.MethodImplAttribute(global::System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | global::System.Runtime.CompilerServices.MethodImplOptions.InternalCall, MethodCodeType = global::System.Runtime.CompilerServices.MethodCodeType.Runtime)]
         [global::System.Runtime.InteropServices.DispIdAttribute(-550)]
         public virtual extern void Refresh();
+        
+        public virtual extern event DDataRepeaterEvents_RepeatedControlUnloadEventHandler RepeatedControlUnload;
+        
+        public virtual extern event DDataRepeaterEvents_RepeatedControlLoadedEventHandler RepeatedControlLoaded;
+        
+        public virtual extern event DDataRepeaterEvents_DataUpdateEventHandler DataUpdate;
+        
+        public virtual extern event DDataRepeaterEvents_CurrentRecordChangedEventHandler CurrentRecordChanged;
+        
+        public virtual extern event DDataRepeaterEvents_VisibleRecordsChangedEventHandler VisibleRecordsChanged;
+        
+        public virtual extern event DDataRepeaterEvents_ActiveRowChangedEventHandler ActiveRowChanged;
+        
+        public virtual extern event DDataRepeaterEvents_MouseUpEventHandler MouseUp;
+        
+        public virtual extern event DDataRepeaterEvents_MouseMoveEventHandler MouseMove;
+        
+        public virtual extern event DDataRepeaterEvents_MouseDownEventHandler MouseDown;
+        
+        public virtual extern event DDataRepeaterEvents_KeyPressEventHandler KeyPress;
+        
+        public virtual extern event DDataRepeaterEvents_KeyUpEventHandler KeyUp;
+        
+        public virtual extern event DDataRepeaterEvents_KeyDownEventHandler KeyDown;
+        
+        public virtual extern event DDataRepeaterEvents_DblClickEventHandler DblClick;
+        
+        public virtual extern event DDataRepeaterEvents_ClickEventHandler Click;
     }
     
     /// <summary>
@@ -451,6 +513,15 @@ namespace MSDataRepeaterLib {
     }
 
     /// <summary>
+    /// The binding's coclass interface, with the Guid of IRepeaterBinding.
+    /// </summary>
+    [global::System.Runtime.InteropServices.ComImportAttribute()]
+    [global::System.Runtime.InteropServices.GuidAttribute("7D21A592-FC9B-11D0-A320-00AA00688B10")]
+    [global::System.Runtime.InteropServices.CoClassAttribute(typeof(RepeaterBindingClass))]
+    public interface RepeaterBinding : IRepeaterBinding {
+    }
+    
+    /// <summary>
     /// Wrapper for the binding coclass, where flag 2 marks it creatable. Its members repeat the
     /// DispId 302 accessor pair of IRepeaterBinding and must stay in step with it.
     /// </summary>
@@ -471,6 +542,15 @@ namespace MSDataRepeaterLib {
         [global::System.Runtime.CompilerServices.SpecialNameAttribute()]
         public virtual extern void set_Tag(
                     [global::System.Runtime.InteropServices.InAttribute()] [global::System.Runtime.InteropServices.MarshalAsAttribute(global::System.Runtime.InteropServices.UnmanagedType.Struct)] ref object pvTag);
+    }
+    
+    /// <summary>
+    /// The bindings collection's coclass interface, with the Guid of IRepeaterBindings.
+    /// </summary>
+    [global::System.Runtime.InteropServices.ComImportAttribute()]
+    [global::System.Runtime.InteropServices.GuidAttribute("7D21A590-FC9B-11D0-A320-00AA00688B10")]
+    [global::System.Runtime.InteropServices.CoClassAttribute(typeof(RepeaterBindingsClass))]
+    public interface RepeaterBindings : IRepeaterBindings {
     }
     
     /// <summary>

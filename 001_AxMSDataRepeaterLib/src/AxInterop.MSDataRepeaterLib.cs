@@ -2,7 +2,7 @@ namespace AxMSDataRepeaterLib
 {
     using System;
     using System.Windows.Forms;
-    using Microsoft.StdFormat;
+    using StdFormat;
 
     /// <summary>
     /// Fields are public and mutable so handlers can rewrite them before the multicaster copies
@@ -36,6 +36,64 @@ namespace AxMSDataRepeaterLib
         {
             this.keyCode = keyCode;
             this.shift = shift;
+        }
+    }
+
+    public class DDataRepeaterEvents_DataUpdateEvent
+    {
+        public bool cancel;
+        public object record;
+        public string field;
+        public DDataRepeaterEvents_DataUpdateEvent(bool cancel, object record, string field)
+        {
+            this.cancel = cancel;
+            this.record = record;
+            this.field = field;
+        }
+    }
+
+    public class DDataRepeaterEvents_MouseUpEvent
+    {
+        public short button;
+        public short shift;
+        public int x;
+        public int y;
+        public DDataRepeaterEvents_MouseUpEvent(short button, short shift, int x, int y)
+        {
+            this.button = button;
+            this.shift = shift;
+            this.x = x;
+            this.y = y;
+        }
+    }
+
+    public class DDataRepeaterEvents_MouseMoveEvent
+    {
+        public short button;
+        public short shift;
+        public int x;
+        public int y;
+        public DDataRepeaterEvents_MouseMoveEvent(short button, short shift, int x, int y)
+        {
+            this.button = button;
+            this.shift = shift;
+            this.x = x;
+            this.y = y;
+        }
+    }
+
+    public class DDataRepeaterEvents_MouseDownEvent
+    {
+        public short button;
+        public short shift;
+        public int x;
+        public int y;
+        public DDataRepeaterEvents_MouseDownEvent(short button, short shift, int x, int y)
+        {
+            this.button = button;
+            this.shift = shift;
+            this.x = x;
+            this.y = y;
         }
     }
 
@@ -146,6 +204,145 @@ namespace AxMSDataRepeaterLib
         {
             EventArgs e = new EventArgs();
             parent.RaiseOnClickEvent(parent, e);
+        }
+    }
+
+    /// <summary>
+    /// Windows Forms wrapper of the DataRepeater control (CLSID 601eb760-8909-11d0-9483-00a0c91110ed,
+    /// MSDataRepeaterLib.DataRepeaterClass). The multicaster that CreateSink advises on the control's
+    /// connection point calls the RaiseOn... methods, each raising the event of the matching name here.
+    /// </summary>
+    [System.Windows.Forms.AxHost.ClsidAttribute("{601eb760-8909-11d0-9483-00a0c91110ed}")]
+    public class AxDataRepeater : System.Windows.Forms.AxHost
+    {
+        private MSDataRepeaterLib.DataRepeater ocx;
+        private AxDataRepeaterEventMulticaster eventMulticaster;
+        private System.Windows.Forms.AxHost.ConnectionPointCookie cookie;
+
+        public AxDataRepeater() : base("601eb760-8909-11d0-9483-00a0c91110ed")
+        {
+        }
+
+        public event EventHandler RepeatedControlUnload;
+        public event EventHandler RepeatedControlLoaded;
+        public event DDataRepeaterEvents_DataUpdateEventHandler DataUpdate;
+        public event EventHandler CurrentRecordChanged;
+        public event EventHandler VisibleRecordsChanged;
+        public event EventHandler ActiveRowChanged;
+        public event DDataRepeaterEvents_MouseUpEventHandler MouseUpEvent;
+        public event DDataRepeaterEvents_MouseMoveEventHandler MouseMoveEvent;
+        public event DDataRepeaterEvents_MouseDownEventHandler MouseDownEvent;
+        public event DDataRepeaterEvents_KeyPressEventHandler KeyPressEvent;
+        public event DDataRepeaterEvents_KeyUpEventHandler KeyUpEvent;
+        public event DDataRepeaterEvents_KeyDownEventHandler KeyDownEvent;
+        public event EventHandler DblClick;
+        public event EventHandler ClickEvent;
+
+        /// <summary>
+        /// Connects the control's events to this wrapper: a multicaster for it is advised on the
+        /// control's DDataRepeaterEvents connection point.
+        /// </summary>
+        protected override void CreateSink()
+        {
+            this.eventMulticaster = new AxDataRepeaterEventMulticaster(this);
+            this.cookie = new System.Windows.Forms.AxHost.ConnectionPointCookie(this.ocx, this.eventMulticaster, typeof(MSDataRepeaterLib.DDataRepeaterEvents));
+        }
+
+        protected override void DetachSink()
+        {
+            this.cookie.Disconnect();
+        }
+
+        /// <summary>
+        /// Takes the control's interface once the control is created; CreateSink advises on it.
+        /// </summary>
+        protected override void AttachInterfaces()
+        {
+            this.ocx = (MSDataRepeaterLib.DataRepeater)this.GetOcx();
+        }
+
+        internal void RaiseOnRepeatedControlUnload(object sender, EventArgs e)
+        {
+            if (this.RepeatedControlUnload != null)
+                this.RepeatedControlUnload(sender, e);
+        }
+
+        internal void RaiseOnRepeatedControlLoaded(object sender, EventArgs e)
+        {
+            if (this.RepeatedControlLoaded != null)
+                this.RepeatedControlLoaded(sender, e);
+        }
+
+        internal void RaiseOnDataUpdate(object sender, DDataRepeaterEvents_DataUpdateEvent e)
+        {
+            if (this.DataUpdate != null)
+                this.DataUpdate(sender, e);
+        }
+
+        internal void RaiseOnCurrentRecordChanged(object sender, EventArgs e)
+        {
+            if (this.CurrentRecordChanged != null)
+                this.CurrentRecordChanged(sender, e);
+        }
+
+        internal void RaiseOnVisibleRecordsChanged(object sender, EventArgs e)
+        {
+            if (this.VisibleRecordsChanged != null)
+                this.VisibleRecordsChanged(sender, e);
+        }
+
+        internal void RaiseOnActiveRowChanged(object sender, EventArgs e)
+        {
+            if (this.ActiveRowChanged != null)
+                this.ActiveRowChanged(sender, e);
+        }
+
+        internal void RaiseOnMouseUpEvent(object sender, DDataRepeaterEvents_MouseUpEvent e)
+        {
+            if (this.MouseUpEvent != null)
+                this.MouseUpEvent(sender, e);
+        }
+
+        internal void RaiseOnMouseMoveEvent(object sender, DDataRepeaterEvents_MouseMoveEvent e)
+        {
+            if (this.MouseMoveEvent != null)
+                this.MouseMoveEvent(sender, e);
+        }
+
+        internal void RaiseOnMouseDownEvent(object sender, DDataRepeaterEvents_MouseDownEvent e)
+        {
+            if (this.MouseDownEvent != null)
+                this.MouseDownEvent(sender, e);
+        }
+
+        internal void RaiseOnKeyPressEvent(object sender, DDataRepeaterEvents_KeyPressEvent e)
+        {
+            if (this.KeyPressEvent != null)
+                this.KeyPressEvent(sender, e);
+        }
+
+        internal void RaiseOnKeyUpEvent(object sender, DDataRepeaterEvents_KeyUpEvent e)
+        {
+            if (this.KeyUpEvent != null)
+                this.KeyUpEvent(sender, e);
+        }
+
+        internal void RaiseOnKeyDownEvent(object sender, DDataRepeaterEvents_KeyDownEvent e)
+        {
+            if (this.KeyDownEvent != null)
+                this.KeyDownEvent(sender, e);
+        }
+
+        internal void RaiseOnDblClick(object sender, EventArgs e)
+        {
+            if (this.DblClick != null)
+                this.DblClick(sender, e);
+        }
+
+        internal void RaiseOnClickEvent(object sender, EventArgs e)
+        {
+            if (this.ClickEvent != null)
+                this.ClickEvent(sender, e);
         }
     }
 

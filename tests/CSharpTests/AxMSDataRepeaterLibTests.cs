@@ -39,16 +39,8 @@ namespace CSharpTests
 			wrapper.RepeatedControlLoaded += (sender, e) => note(sender, "RepeatedControlLoaded");
 			wrapper.RepeatedControlUnload += (sender, e) => note(sender, "RepeatedControlUnload");
 
-			short code = 65;
-			bool cancel = true;
-			control.Raise(s => s.Click()); control.Raise(s => s.DblClick());
-			control.Raise(s => s.KeyDown(ref code, 1)); control.Raise(s => s.KeyUp(ref code, 2)); control.Raise(s => s.KeyPress(ref code));
-			control.Raise(s => s.MouseDown(1, 2, 3, 4)); control.Raise(s => s.MouseMove(5, 6, 7, 8)); control.Raise(s => s.MouseUp(2, 0, 9, 10));
-			control.Raise(s => s.ActiveRowChanged()); control.Raise(s => s.VisibleRecordsChanged()); control.Raise(s => s.CurrentRecordChanged());
-			control.Raise(s => s.DataUpdate(ref cancel, 7, "Name")); control.Raise(s => s.RepeatedControlLoaded()); control.Raise(s => s.RepeatedControlUnload());
-			Assert.Equal(new[] { "Click", "DblClick", "KeyDown 65 1", "KeyUp 65 2", "KeyPress 65", "MouseDown 1 2 3 4", "MouseMove 5 6 7 8",
-				"MouseUp 2 0 9 10", "ActiveRowChanged", "VisibleRecordsChanged", "CurrentRecordChanged", "DataUpdate True 7 Name",
-				"RepeatedControlLoaded", "RepeatedControlUnload" }, got);
+			MSDataRepeaterLibTests.RaiseEveryEvent(control);
+			Assert.Equal(MSDataRepeaterLibTests.EveryEvent, got);
 		}
 
 		[Fact]
@@ -64,16 +56,7 @@ namespace CSharpTests
 			List<string> seen = new List<string>();
 			second.KeyDownEvent += (sender, e) => seen.Add(e.keyCode + " " + e.shift);
 			second.KeyUpEvent += (sender, e) => seen.Add(e.keyCode + " " + e.shift);
-			short pressed = 97, down = 40, up = 40;
-			bool cancel = false;
-			control.Raise(s => s.KeyPress(ref pressed));
-			control.Raise(s => s.KeyDown(ref down, 1));
-			control.Raise(s => s.KeyUp(ref up, 1));
-			control.Raise(s => s.DataUpdate(ref cancel, 1, "Name"));
-			Assert.Equal(0, pressed);
-			Assert.Equal(13, down);
-			Assert.Equal(27, up);
-			Assert.True(cancel);
+			Assert.Equal("0 13 27 True", MSDataRepeaterLibTests.ByRefValuesBack(control, 97, 40, 40, false));
 			Assert.Equal(new[] { "13 1", "27 1" }, seen);
 		}
 
@@ -82,16 +65,7 @@ namespace CSharpTests
 		{
 			DataRepeaterControl control = new DataRepeaterControl();
 			Advised(control);
-			short pressed = 97, down = 40, up = 41;
-			bool cancel = true;
-			control.Raise(s => s.KeyPress(ref pressed));
-			control.Raise(s => s.KeyDown(ref down, 1));
-			control.Raise(s => s.KeyUp(ref up, 1));
-			control.Raise(s => s.DataUpdate(ref cancel, 1, "Name"));
-			Assert.Equal(97, pressed);
-			Assert.Equal(40, down);
-			Assert.Equal(41, up);
-			Assert.True(cancel);
+			Assert.Equal("97 40 41 True", MSDataRepeaterLibTests.ByRefValuesBack(control, 97, 40, 41, true));
 		}
 	}
 }

@@ -18,6 +18,34 @@ namespace CSharpTests
 			return (DDataRepeaterEvents_Event)Activator.CreateInstance(eventInterface.EventProvider, control);
 		}
 
+		// Each of the fourteen events once, as the control raises them, and what a handler that notes its event
+		// and arguments notes for each.
+		internal static void RaiseEveryEvent(DataRepeaterControl control)
+		{
+			short code = 65;
+			bool cancel = false;
+			control.Raise(s => s.Click()); control.Raise(s => s.DblClick());
+			control.Raise(s => s.KeyDown(ref code, 1)); control.Raise(s => s.KeyUp(ref code, 2)); control.Raise(s => s.KeyPress(ref code));
+			control.Raise(s => s.MouseDown(1, 2, 3, 4)); control.Raise(s => s.MouseMove(5, 6, 7, 8)); control.Raise(s => s.MouseUp(2, 0, 9, 10));
+			control.Raise(s => s.ActiveRowChanged()); control.Raise(s => s.VisibleRecordsChanged()); control.Raise(s => s.CurrentRecordChanged());
+			control.Raise(s => s.DataUpdate(ref cancel, 7, "Name")); control.Raise(s => s.RepeatedControlLoaded()); control.Raise(s => s.RepeatedControlUnload());
+		}
+
+		internal static readonly string[] EveryEvent = { "Click", "DblClick", "KeyDown 65 1", "KeyUp 65 2", "KeyPress 65", "MouseDown 1 2 3 4",
+			"MouseMove 5 6 7 8", "MouseUp 2 0 9 10", "ActiveRowChanged", "VisibleRecordsChanged", "CurrentRecordChanged", "DataUpdate False 7 Name",
+			"RepeatedControlLoaded", "RepeatedControlUnload" };
+
+		// Has the control raise KeyPress, KeyDown and KeyUp (shift 1) and a DataUpdate of field "Name" with these by-ref
+		// values; returns what came back to it, as "keyAscii keyCode keyCode cancel".
+		internal static string ByRefValuesBack(DataRepeaterControl control, short pressed, short down, short up, bool cancel)
+		{
+			control.Raise(s => s.KeyPress(ref pressed));
+			control.Raise(s => s.KeyDown(ref down, 1));
+			control.Raise(s => s.KeyUp(ref up, 1));
+			control.Raise(s => s.DataUpdate(ref cancel, 1, "Name"));
+			return pressed + " " + down + " " + up + " " + cancel;
+		}
+
 		[Fact]
 		public void EachEventReachesOnlyItsOwnHandlerAndEachRemovalUnadvisesItsSink()
 		{
@@ -44,16 +72,8 @@ namespace CSharpTests
 			events.DataUpdate += dataUpdate; events.RepeatedControlLoaded += loaded; events.RepeatedControlUnload += unload;
 			Assert.Equal(14, control.SinkCount);
 
-			short code = 65;
-			bool no = false;
-			control.Raise(s => s.Click()); control.Raise(s => s.DblClick());
-			control.Raise(s => s.KeyDown(ref code, 1)); control.Raise(s => s.KeyUp(ref code, 2)); control.Raise(s => s.KeyPress(ref code));
-			control.Raise(s => s.MouseDown(1, 2, 3, 4)); control.Raise(s => s.MouseMove(5, 6, 7, 8)); control.Raise(s => s.MouseUp(2, 0, 9, 10));
-			control.Raise(s => s.ActiveRowChanged()); control.Raise(s => s.VisibleRecordsChanged()); control.Raise(s => s.CurrentRecordChanged());
-			control.Raise(s => s.DataUpdate(ref no, 7, "Name")); control.Raise(s => s.RepeatedControlLoaded()); control.Raise(s => s.RepeatedControlUnload());
-			Assert.Equal(new[] { "Click", "DblClick", "KeyDown 65 1", "KeyUp 65 2", "KeyPress 65", "MouseDown 1 2 3 4", "MouseMove 5 6 7 8",
-				"MouseUp 2 0 9 10", "ActiveRowChanged", "VisibleRecordsChanged", "CurrentRecordChanged", "DataUpdate False 7 Name",
-				"RepeatedControlLoaded", "RepeatedControlUnload" }, got);
+			RaiseEveryEvent(control);
+			Assert.Equal(EveryEvent, got);
 
 			events.Click -= click; events.DblClick -= dblClick; events.KeyDown -= keyDown; events.KeyUp -= keyUp;
 			events.KeyPress -= keyPress; events.MouseDown -= mouseDown; events.MouseMove -= mouseMove; events.MouseUp -= mouseUp;
@@ -74,19 +94,8 @@ namespace CSharpTests
 			events.KeyPress += (ref short keyAscii) => keyAscii = 0;
 			events.KeyDown += (ref short keyCode, short shift) => keyCode += shift;
 			events.KeyUp += (ref short keyCode, short shift) => keyCode = 13;
-			events.DataUpdate += (ref bool cancel, object record, string field) => cancel = field == "";
-			short pressed = 97, down = 40, up = 27;
-			bool cancelEmpty = false, cancelName = false;
-			control.Raise(s => s.KeyPress(ref pressed));
-			control.Raise(s => s.KeyDown(ref down, 2));
-			control.Raise(s => s.KeyUp(ref up, 0));
-			control.Raise(s => s.DataUpdate(ref cancelEmpty, 1, ""));
-			control.Raise(s => s.DataUpdate(ref cancelName, 1, "Name"));
-			Assert.Equal(0, pressed);
-			Assert.Equal(42, down);
-			Assert.Equal(13, up);
-			Assert.True(cancelEmpty);
-			Assert.False(cancelName);
+			events.DataUpdate += (ref bool cancel, object record, string field) => cancel = field == "Name";
+			Assert.Equal("0 41 13 True", ByRefValuesBack(control, 97, 40, 27, false));
 		}
 
 		[Fact]

@@ -28,7 +28,7 @@ Module Module1
     For i = 0 To maxLoop
       s2 &= s
     Next
-    Return s
+    Return s2
   End Function
   Private Function Slow2() As String
     Dim s As String = "TestString"
@@ -37,6 +37,6 @@ Module Module1
     For i = 0 To maxLoop
       s2 &= s
     Next
-    Return s
+    Return s2
   End Function
 End Module

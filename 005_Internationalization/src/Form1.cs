@@ -194,6 +194,9 @@ namespace Internationalization
 		{
 			string sLanguage;
 			sLanguage = System.Globalization.CultureInfo.CurrentCulture.ToString();
+			// Ressourcen gibt es nur für Deutsch, Englisch und Russisch; jede andere Kultur bekommt die deutschen Texte.
+			if (sLanguage != "en-US" && sLanguage != "ru-RU")
+				sLanguage = "de-DE";
 			ReadResources(sLanguage);	
 		}
 	}

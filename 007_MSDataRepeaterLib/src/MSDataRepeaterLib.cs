@@ -291,10 +291,11 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					// Count is read before RemoveAt, so Count==1 below means the list held only
-					// this helper and is now empty. With three helpers spread over any events,
+					// Before the first add and after the last remove there is no list, and nothing
+					// to remove. Count is read before RemoveAt, so Count==1 below means the list
+					// held only this helper and is now empty. With three helpers spread over any events,
 					// Count is 3 and the connection stays open.
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -364,7 +365,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -418,7 +419,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -472,7 +473,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -526,7 +527,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -580,7 +581,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -634,7 +635,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -688,7 +689,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -742,7 +743,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -796,7 +797,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -850,7 +851,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -904,7 +905,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -958,7 +959,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -1012,7 +1013,7 @@ namespace MSDataRepeaterLib
 				Monitor.Enter(this);
 				try
 				{
-					int Count = m_aEventSinkHelpers.Count;
+					int Count = m_aEventSinkHelpers==null ? 0 : m_aEventSinkHelpers.Count;
 					for (int i=0;i<Count;++i)
 					{
 						DDataRepeaterEvents_SinkHelper pSink=(DDataRepeaterEvents_SinkHelper)m_aEventSinkHelpers[i];
@@ -1049,8 +1050,21 @@ namespace MSDataRepeaterLib
 
         public  void Dispose()
         {
-           // This only suppresses finalization. Helpers stay advised and the connection point
-           // stays held until their handlers are removed through the remove accessors.
+           // Unadvises every helper still advised and releases the connection point, as the
+           // last remove does.
+           Monitor.Enter(this);
+           try
+           {
+               if (m_ConnectionPoint!=null)
+               {
+                   foreach (DDataRepeaterEvents_SinkHelper pSink in m_aEventSinkHelpers)
+                       m_ConnectionPoint.Unadvise(pSink.m_dwCookie);
+                   Marshal.ReleaseComObject(m_ConnectionPoint);
+                   m_ConnectionPoint=null;
+                   m_aEventSinkHelpers=null;
+               }
+           }
+           finally{Monitor.Exit(this);}
            GC.SuppressFinalize(this);
         }
 

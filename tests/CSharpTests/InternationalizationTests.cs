@@ -20,11 +20,11 @@ namespace CSharpTests
 				language.Text, language.MenuItems[0].Text, language.MenuItems[1].Text, language.MenuItems[2].Text };
 		}
 
-		// Shows Form1, whose Load reads the texts of the current culture, under en-US.
-		static Internationalization.Form1 ShowInEnglish()
+		// Shows Form1, whose Load reads the texts of the current culture, under the given culture.
+		static Internationalization.Form1 ShowIn(string culture)
 		{
 			CultureInfo before = Thread.CurrentThread.CurrentCulture;
-			Thread.CurrentThread.CurrentCulture = new CultureInfo("en-US");
+			Thread.CurrentThread.CurrentCulture = new CultureInfo(culture);
 			Internationalization.Form1 form = new Internationalization.Form1();
 			try { form.Show(); }
 			finally { Thread.CurrentThread.CurrentCulture = before; }
@@ -34,14 +34,17 @@ namespace CSharpTests
 		[Fact]
 		public void LoadShowsTheTextsOfTheCurrentCulture()
 		{
-			using (Internationalization.Form1 form = ShowInEnglish())
+			using (Internationalization.Form1 form = ShowIn("en-US"))
 				Assert.Equal(English, Texts(form));
+			// A culture without resources of its own gets the German texts.
+			using (Internationalization.Form1 form = ShowIn("fr-FR"))
+				Assert.Equal(German, Texts(form));
 		}
 
 		[Fact]
 		public void LanguageMenuSwitchesAllTexts()
 		{
-			using (Internationalization.Form1 form = ShowInEnglish())
+			using (Internationalization.Form1 form = ShowIn("en-US"))
 			{
 				form.Menu.MenuItems[0].MenuItems[2].PerformClick();
 				Assert.Equal(Russian, Texts(form));

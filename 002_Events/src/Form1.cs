@@ -1,4 +1,3 @@
-using Microsoft.VisualBasic;
 using System;
 using System.ComponentModel;
 using System.Diagnostics;
@@ -255,12 +254,11 @@ namespace Events
 		private void btnAddTB_Click(Object sender, System.EventArgs e)
 		{
 			TextBox newTB = new TextBox();
-			var _with1 = newTB;
-			_with1.Name = "tbNew";
-			_with1.Top = checked(this.btnAddTB.Top + this.btnAddTB.Height + 20);
-			_with1.Left = this.btnAddTB.Left;
-			_with1.Width = this.btnAddTB.Width;
-			_with1.Visible = true;
+			newTB.Name = "tbNew";
+			newTB.Top = this.btnAddTB.Top + this.btnAddTB.Height + 20;
+			newTB.Left = this.btnAddTB.Left;
+			newTB.Width = this.btnAddTB.Width;
+			newTB.Visible = true;
 			this.Controls.Add(newTB);
 			newTB.Click += TBClickHandler;
 		}

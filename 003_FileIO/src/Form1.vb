@@ -34,9 +34,8 @@ Partial Public Class Form1
 		Loop While i <= 10000
 		Dim endTime As Date = Now
 
-		' A tick is 100 nanoseconds, so 10^7 ticks make one second; 25,000,000 ticks shows as
-		' "2.50 sec".
-		txtTimeOld.Text = ((endTime.Ticks - startTime.Ticks) / (10 ^ 7)).ToString("0.00 ""sec""")
+		' 25,000,000 ticks shows as "2.50 sec".
+		txtTimeOld.Text = ((endTime.Ticks - startTime.Ticks) / TimeSpan.TicksPerSecond).ToString("0.00 ""sec""")
 	End Sub
 
 	Private Sub btnReadNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReadNew.Click
@@ -56,7 +55,7 @@ Partial Public Class Form1
 		Loop While i <= 10000
 		Dim endTime As Date = Now
 
-		txtTimeNew.Text = ((endTime.Ticks - startTime.Ticks) / (10 ^ 7)).ToString("0.00 ""sec""")
+		txtTimeNew.Text = ((endTime.Ticks - startTime.Ticks) / TimeSpan.TicksPerSecond).ToString("0.00 ""sec""")
 
 	End Sub
 End Class

@@ -7,8 +7,8 @@ Module Module1
     Dim d As Date = Now
     Dim s As String
     s = Fast()
-    ' A tick is 100 nanoseconds, so dividing by 10^7 gives seconds; 15,000,000 ticks prints 1.500.
-    Console.WriteLine(((Now.Ticks - d.Ticks) / Math.Pow(10, 7)).ToString("0.000"))
+    ' 15,000,000 ticks prints 1.500.
+    Console.WriteLine(((Now.Ticks - d.Ticks) / TimeSpan.TicksPerSecond).ToString("0.000"))
     Console.ReadLine()
   End Sub
   Private Function Fast() As String

@@ -35,8 +35,7 @@ Public Class Form1
         Dim menuItem1 As New MenuItem("Datei")
         ' Length - 1 is the last index, e.g. 7 - 1 = 6, so every entry is added once in array
         ' order.
-        For i As Short = 0 To System.Convert.ToInt16(menuItems1.Length _
-                             - 1)
+        For i As Integer = 0 To menuItems1.Length - 1
             menuItem1.MenuItems.Add(menuItems1(i))
         Next
 
@@ -53,8 +52,7 @@ Public Class Form1
             New System.EventHandler(AddressOf Me.OnClickHandler))
 
         Dim menuItem2 As New MenuItem("Bearbeiten")
-        For i As Short = 0 To System.Convert.ToInt16(menuItems2.Length _
-                             - 1)
+        For i As Integer = 0 To menuItems2.Length - 1
             menuItem2.MenuItems.Add(menuItems2(i))
         Next
 
@@ -71,8 +69,7 @@ Public Class Form1
             New System.EventHandler(AddressOf Me.OnClickHandler))
 
         Dim menuItem3 As New MenuItem("?")
-        For i As Short = 0 To System.Convert.ToInt16(menuItems3.Length _
-                             - 1)
+        For i As Integer = 0 To menuItems3.Length - 1
             menuItem3.MenuItems.Add(menuItems3(i))
         Next
 

@@ -87,12 +87,12 @@ namespace MSDataRepeaterLib
 		/// <summary>
 		///DataUpdate event dispatcher.
 		/// </summary>
-		public void DataUpdate(ref bool cancel , object value , string propertyName)
+		public void DataUpdate(ref bool cancel , object record , string field)
 		{
 			// cancel is passed by reference, so a value the handler sets goes back to the control
 			// through this call. With no handler, cancel is returned unchanged.
 			if (m_DataUpdateDelegate!=null)
-				m_DataUpdateDelegate(ref cancel,  value,  propertyName);
+				m_DataUpdateDelegate(ref cancel,  record,  field);
 		}
 
 		/// <summary>
@@ -219,26 +219,12 @@ namespace MSDataRepeaterLib
        	//assigns connection point of an interface of id 5EED19E0-8909-11D0-9483-00A0C91110ED.
        	private void Init()
        	{
-       		//interface id.	
        		UCOMIConnectionPoint pcpOut=null;
 
-       		// This is the same interface id as in the summary of DDataRepeaterEvents_SinkHelper.
-       		// The connection point must be the one for the interface the helpers implement, or
-       		// Advise would be handed sinks of the wrong type.
-       		Guid IID=new Guid
-       		(
-				0x5eed19e0, 
-				0x8909, 
-				0x11d0, 
-				0x94, 
-				0x83, 
-				0x0, 
-				0xa0, 
-				0xc9, 
-				0x11, 
-				0x10, 
-				0xed
-			);
+       		// The id of DDataRepeaterEvents, the interface the helpers implement. The connection
+       		// point must be the one for that interface, or Advise would be handed sinks of the
+       		// wrong type.
+       		Guid IID=typeof(DDataRepeaterEvents).GUID;
        		// Runs under the lock of an add accessor. It runs once per cycle of first add to last
        		// remove, not once per provider.
        		m_ConnectionPointContainer.FindConnectionPoint(ref IID,out pcpOut);
